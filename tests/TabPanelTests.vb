@@ -9,6 +9,7 @@ Public Class TabPanelTests
     Private tab As TabPanel
     Private ReadOnly window As New Form
     Private ReadOnly output As New IO.StringWriter
+    Private ReadOnly standardOutput As IO.TextWriter = Console.Out
 
     Public Sub New()
         Console.SetOut(output)
@@ -16,7 +17,7 @@ Public Class TabPanelTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         window.Dispose()
-        Console.SetOut(New IO.StreamWriter(Console.OpenStandardOutput()) With {.AutoFlush = True})
+        Console.SetOut(standardOutput)
     End Sub
 
     Private Sub Open()
