@@ -171,6 +171,7 @@ Public Class TabPanel
 
         m_kernel.PushUndoModifyObject(m_objwrp, False)
         m_panel.m_dockingPosition = dockingPosition.Position
+        m_kernel.ReflectPropertyChange(m_objwrp.objectname)
     End Sub
 
     Private Sub cbxDocking_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxDocking.CheckedChanged
