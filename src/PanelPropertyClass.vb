@@ -54,14 +54,15 @@ Public Class PanelPropertyClass
 
             Dim l_str_Objet As String = m_object.objectname
 
+            ' CInt throws on text such as "abc" before any undo step is pushed, and the property grid
+            ' refuses the value. Fractions round to the nearest even number: "12.6" gives 13, "12.5" gives 12.
+            Dim l_int_MinHeight As Integer = CInt(Value)
+
             m_kernel.PushUndoPropertyLong(l_str_Objet, "min_height", m_object.min_height, True)
 
             Try
 
-                ' CInt throws on text such as "abc". The empty Catch then leaves min_height
-                ' unchanged, although an undo step was already pushed. Fractions round to the
-                ' nearest even number: "12.6" gives 13, "12.5" gives 12.
-                m_object.min_height = CInt(Value)
+                m_object.min_height = l_int_MinHeight
 
                 m_kernel.PlaceFloatingBoxs()
             Catch

@@ -25,11 +25,11 @@ Public Class PanelPropertyClassTests
     End Sub
 
     <Fact>
-    Public Sub MinHeight_TakesANumberAndLeavesTheValueOnText()
+    Public Sub MinHeight_TakesANumberAndRefusesText()
         properties.MinHeight = "120"
         Assert.Equal(120, obj.min_height)
 
-        properties.MinHeight = "abc"
+        Assert.Throws(Of InvalidCastException)(Sub() properties.MinHeight = "abc")
         Assert.Equal("120", properties.MinHeight)
     End Sub
 
