@@ -124,7 +124,7 @@ Public Class TabPanel
 
     End Sub
 
-    Private Sub UcLibBodyGradientColor1_SettingChanged() Handles UcLibBackgroundColor1.SettingChanged
+    Private Sub UcLibBackgroundColor1_SettingChanged() Handles UcLibBackgroundColor1.SettingChanged
 
 
         ' FillPanelTab sets every control, and those controls raise their change events. This
@@ -140,7 +140,7 @@ Public Class TabPanel
 
     End Sub
 
-    Private Sub UcLibBodyGradientColor2_SettingChanged() Handles UcLibBackgroundColor2.SettingChanged
+    Private Sub UcLibBackgroundColor2_SettingChanged() Handles UcLibBackgroundColor2.SettingChanged
 
         If Not m_blnInitDone Then
             Exit Sub
@@ -202,7 +202,7 @@ Public Class TabPanel
     ''' CheckedChanged whenever the value changes, which records a second undo entry and calls
     ''' SetIsFullWidth.
     ''' </summary>
-    Private Sub cbxExtensible_EnabledChanged() Handles m_panel.OnParentChange
+    Private Sub m_panel_OnParentChange() Handles m_panel.OnParentChange
         If Not m_blnInitDone Then
             Exit Sub
         End If
