@@ -237,16 +237,9 @@ Public Class TabPanel
 
     Private Sub butFNSelUp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butFNSelUp.Click
 
-        Dim showWarning As Boolean = False
-
-        Dim str As String
         Dim sshort As String
 
-        If m_panel.m_BodyBGFilename = "" Then
-            showWarning = True
-        End If
-        str = OpenFile.GetImageFile(Me, txtFilename.Text, True)
-        sshort = str
+        sshort = OpenFile.GetImageFile(Me, txtFilename.Text, True)
 
         ' An empty result means no file was chosen.
         If (sshort = "") Then
