@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 Imports LMWebCreatorKernelRes11
 
-''' <summary>The property grid's jobs, through PanelPropertyClass as the host creates it.</summary>
+''' <summary>What the property grid does, through PanelPropertyClass as the host creates it.</summary>
 Public Class PanelPropertyClassTests
 
     Private ReadOnly kernel As New CLMKernel("en-US", False)

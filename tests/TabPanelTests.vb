@@ -1,4 +1,4 @@
-''' <summary>The tab's jobs, through TabPanel as the host opens it: New, then Init, in a shown window.</summary>
+''' <summary>What the tab does, through TabPanel as the host opens it: New, then Init, in a shown window.</summary>
 Public Class TabPanelTests
     Implements IDisposable
 
